@@ -52,6 +52,10 @@ Public Class MediumDetectionTests
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
 
+    Private Shared Function Enabled(ByVal form As Form, ByVal ParamArray names() As String) As Boolean()
+        Return names.Select(Function(name) Find(Of Control)(form, name).Enabled).ToArray()
+    End Function
+
     ''' <summary>A key pressed on the dialog, on the way a key down takes through the form.</summary>
     Private Shared Sub Press(ByVal form As Form, ByVal key As Keys)
         Dim message = Windows.Forms.Message.Create(form.Handle, &H100, New IntPtr(key), IntPtr.Zero)
@@ -73,8 +77,8 @@ Public Class MediumDetectionTests
                  Assert.True(Find(Of Panel)(dialog, "PanelMedimDetection").Enabled)
                  Assert.Equal({"index", "", "index-ipad"}, {"LmPathBoxDesktop", "LmPathBoxMobile", "LmPathBoxiPad"}.Select(Function(name) Find(Of Control)(dialog, name).Text))
                  Assert.Equal(1, Find(Of ComboBox)(dialog, "ComboDeseignFor").SelectedIndex)
-                 Assert.Equal({True, False, True}, {"PanelDesktop", "PanelMobile", "PaneliPad"}.Select(Function(name) Find(Of Control)(dialog, name).Enabled))
-                 Assert.Equal({True, False, True}, {"butDelPageDesktop", "butDelPageMobile", "butDelPageiPad"}.Select(Function(name) Find(Of Control)(dialog, name).Enabled))
+                 Assert.Equal({True, False, True}, Enabled(dialog, "PanelDesktop", "PanelMobile", "PaneliPad"))
+                 Assert.Equal({True, False, True}, Enabled(dialog, "butDelPageDesktop", "butDelPageMobile", "butDelPageiPad"))
                  dialog.Close()
              End Sub)
     End Sub
@@ -116,7 +120,7 @@ Public Class MediumDetectionTests
                  check.Checked = True
                  Assert.True(panel.Enabled)
                  Find(Of ComboBox)(dialog, "ComboDeseignFor").SelectedIndex = 2
-                 Assert.Equal({True, True, False}, {"PanelDesktop", "PanelMobile", "PaneliPad"}.Select(Function(name) Find(Of Control)(dialog, name).Enabled))
+                 Assert.Equal({True, True, False}, Enabled(dialog, "PanelDesktop", "PanelMobile", "PaneliPad"))
                  check.Checked = False
                  Assert.False(panel.Enabled)
                  dialog.Close()
