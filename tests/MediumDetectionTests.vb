@@ -39,6 +39,8 @@ Public Class MediumDetectionTests
                 timer.Dispose()
                 Try
                     If Form.ActiveForm IsNot shown Then Throw New TimeoutException(GetType(T).Name & " was never activated: is a window manager running?")
+                    ' ActiveForm asks the X server, which can say so before the form has handled its activation.
+                    Application.DoEvents()
                     act(shown)
                 Catch e As Exception
                     failure = If(failure, e)
