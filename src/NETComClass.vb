@@ -219,13 +219,14 @@ Public Class NETComClass
         Set(ByVal Value As String)
 
             Dim _name As String = CType(m_object, ILMObject).objectname
+            ' CInt throws on non-numeric text before any undo entry is pushed, so the grid reports
+            ' the error and min_height stays. CInt rounds to even, so "12.5" becomes 12 and "13.5"
+            ' becomes 14.
+            Dim _minHeight As Integer = CInt(Value)
             m_kernel.PushUndoPropertyLong(_name, "min_height", CType(m_object, ILMObject).min_height, True)
 
             Try
-                ' CInt throws on non-numeric text. The empty Catch then leaves min_height
-                ' unchanged, but the undo entry above has already been pushed. CInt rounds to
-                ' even, so "12.5" becomes 12 and "13.5" becomes 14.
-                CType(m_object, ILMObject).min_height = CInt(Value)
+                CType(m_object, ILMObject).min_height = _minHeight
                 ' This is reached only when the assignment succeeded, so floating boxes are
                 ' re-placed only after a real change.
                 m_kernel.PlaceFloatingBoxs()
@@ -255,10 +256,12 @@ Public Class NETComClass
         Set(ByVal Value As String)
 
             Dim _name As String = CType(m_object, ILMObject).objectname
+            ' CInt throws on non-numeric text before any undo entry, so the grid reports the error
+            ' and nothing is regenerated.
+            Dim _width As Integer = CInt(Value)
 
             m_kernel.UndoPropertyMarkBegin(True)
-            ' The old W is pushed before any change, so the undo entry exists even when the
-            ' conversion below fails.
+            ' The old W is pushed before any change.
             m_kernel.PushUndoPropertyLong(_name, "W", CType(m_object, ILMObject).W, True)
 
             Try
@@ -269,13 +272,13 @@ Public Class NETComClass
                 CType(m_object, ILMObject).CalculElementToFullSize(0, 0, 0, 0, x, y, w, h)
                 ' Only the width slot takes the new value. The height passed in is the one from
                 ' the first call, so H is left alone.
-                CType(m_object, ILMObject).CalculFullSizeToElement(x, y, CInt(Value), h, x, y, w, h)
+                CType(m_object, ILMObject).CalculFullSizeToElement(x, y, _width, h, x, y, w, h)
                 CType(m_object, ILMObject).W = (w)
             Catch
             End Try
 
             ' This sits outside the Try, so the size reflection and the regeneration run even when
-            ' CInt rejects the value and W keeps its old number.
+            ' the size conversion fails and W keeps its old number.
             m_kernel.ReflectSizeChange(_name)
             m_kernel.RegenerateObjects()
 
@@ -289,6 +292,8 @@ Public Class NETComClass
         Set(ByVal Value As String)
 
             Dim _name As String = CType(m_object, ILMObject).objectname
+            ' As in Width, non-numeric text throws here, before the undo entry.
+            Dim _height As Integer = CInt(Value)
             m_kernel.PushUndoPropertyLong(_name, "H", CType(m_object, ILMObject).H, True)
 
             Try
@@ -296,7 +301,7 @@ Public Class NETComClass
                 ' This mirrors Width. The typed value goes in the full-height slot and is
                 ' converted back before being stored in H.
                 CType(m_object, ILMObject).CalculElementToFullSize(0, 0, 0, 0, x, y, w, h)
-                CType(m_object, ILMObject).CalculFullSizeToElement(x, y, w, CInt(Value), x, y, w, h)
+                CType(m_object, ILMObject).CalculFullSizeToElement(x, y, w, _height, x, y, w, h)
                 CType(m_object, ILMObject).H = (h)
             Catch
             End Try
@@ -321,7 +326,7 @@ Public Class NETComClass
 
     <ComponentModel.Browsable(False)> Public Overloads ReadOnly Property PublishOnInternet() As Boolean
         Get
-            Return MyBase.Visible
+            Return CType(m_object, ILMObject).PublishOnInternet
         End Get
     End Property
 

@@ -25,6 +25,7 @@ Namespace LMHypKernelWrp9
         Property IsMaximize As Boolean
         Property RollOver As String
         Property Visible As Boolean
+        Property PublishOnInternet As Boolean
         Property Delai_App As Integer
         Property Delai_DisApp As Integer
         Property Effect As String
@@ -66,6 +67,7 @@ Namespace LMHypKernelWrp9
         Public Property IsMaximize As Boolean Implements ILMObject.IsMaximize
         Public Property RollOver As String Implements ILMObject.RollOver
         Public Property Visible As Boolean = True Implements ILMObject.Visible
+        Public Property PublishOnInternet As Boolean = True Implements ILMObject.PublishOnInternet
         Public Property Delai_App As Integer Implements ILMObject.Delai_App
         Public Property Delai_DisApp As Integer Implements ILMObject.Delai_DisApp
         Public Property Effect As String Implements ILMObject.Effect

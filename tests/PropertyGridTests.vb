@@ -32,6 +32,7 @@ Public Class PropertyGridTests
 
     <Fact>
     Public Sub GridListsTheBrowsableSettingsUnderTheOptionsText()
+        page.PublishOnInternet = False
         Dim items = Entries()
 
         Assert.Equal({"AutoHeight", "Height", "MinHeight", "Name", "Padding", "Padding_Bottom", "Padding_Left", "Padding_Right", "Padding_Top", "Width"}, items.Keys.OrderBy(Function(name) name))
@@ -39,6 +40,7 @@ Public Class PropertyGridTests
         Assert.All(items.Values.Where(Function(item) item.Label <> "Name"), Sub(item) Assert.Equal("Options", item.Parent.Label))
         Assert.True(items("Name").PropertyDescriptor.IsReadOnly)
         Assert.False(items("MinHeight").PropertyDescriptor.IsReadOnly)
+        Assert.False(CType(grid.SelectedObject, NETComClass).PublishOnInternet)
     End Sub
 
     <Fact>
@@ -48,13 +50,12 @@ Public Class PropertyGridTests
 
         Edit(items("AutoHeight"), "True")
         Edit(items("MinHeight"), "120")
-        Edit(items("MinHeight"), "tall")
+        Assert.ThrowsAny(Of Exception)(Sub() Edit(items("MinHeight"), "tall"))
 
         Assert.True(page.AutoHeight)
         Assert.Equal(120, page.min_height)
         Assert.Equal({"PushUndoPropertyBoolean(index, autoheight, False, True)", "PlaceFloatingBoxs()",
-                      "PushUndoPropertyLong(index, min_height, 50, True)", "PlaceFloatingBoxs()",
-                      "PushUndoPropertyLong(index, min_height, 120, True)"}, kernel.Calls)
+                      "PushUndoPropertyLong(index, min_height, 50, True)", "PlaceFloatingBoxs()"}, kernel.Calls)
     End Sub
 
     <Fact>
@@ -69,15 +70,15 @@ Public Class PropertyGridTests
 
         Edit(items("Width"), "200")
         Edit(items("Height"), "50")
-        Edit(items("Width"), "wide")
+        Assert.ThrowsAny(Of Exception)(Sub() Edit(items("Width"), "wide"))
+        Assert.ThrowsAny(Of Exception)(Sub() Edit(items("Height"), "high"))
 
         Assert.Equal(188, page.W)
         Assert.Equal(45, page.H)
         Assert.Equal("200", items("Width").Value)
         Assert.Equal("50", items("Height").Value)
         Assert.Equal({"UndoPropertyMarkBegin(True)", "PushUndoPropertyLong(index, W, 100, True)", "ReflectSizeChange(index)", "RegenerateObjects()",
-                      "PushUndoPropertyLong(index, H, 80, True)", "ReflectSizeChange(index)", "RegenerateObjects()",
-                      "UndoPropertyMarkBegin(True)", "PushUndoPropertyLong(index, W, 188, True)", "ReflectSizeChange(index)", "RegenerateObjects()"}, kernel.Calls)
+                      "PushUndoPropertyLong(index, H, 80, True)", "ReflectSizeChange(index)", "RegenerateObjects()"}, kernel.Calls)
     End Sub
 
     <Fact>
