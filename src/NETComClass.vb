@@ -273,7 +273,7 @@ Public Class NETComClass
                 ' Only the width slot takes the new value. The height passed in is the one from
                 ' the first call, so H is left alone.
                 CType(m_object, ILMObject).CalculFullSizeToElement(x, y, _width, h, x, y, w, h)
-                CType(m_object, ILMObject).W = (w)
+                CType(m_object, ILMObject).W = w
             Catch
             End Try
 
@@ -302,7 +302,7 @@ Public Class NETComClass
                 ' converted back before being stored in H.
                 CType(m_object, ILMObject).CalculElementToFullSize(0, 0, 0, 0, x, y, w, h)
                 CType(m_object, ILMObject).CalculFullSizeToElement(x, y, w, _height, x, y, w, h)
-                CType(m_object, ILMObject).H = (h)
+                CType(m_object, ILMObject).H = h
             Catch
             End Try
 
