@@ -389,23 +389,23 @@ Public Class ObjectPropertyDescriptor
 
             ' Option Strict Off lets this narrow implicitly. If the edited object is not a
             ' CLMPage, reading IsReadOnly throws.
-            Dim m_page As CLMPage = m_object
+            Dim _page As CLMPage = m_object
             Dim _propName As String = basePropertyDescriptor.Name
             ' The four login fields are forced read-only while the page has no password. When it
             ' has one, they fall through to the base rule.
             Select Case (_propName)
                 Case "PageLogin"
-                    If Not m_page.IsPassword Then Return True
+                    If Not _page.IsPassword Then Return True
                 Case "PagePassword"
-                    If Not m_page.IsPassword Then Return True
+                    If Not _page.IsPassword Then Return True
                 Case "TimeSession"
-                    If Not m_page.IsPassword Then Return True
+                    If Not _page.IsPassword Then Return True
                 Case "PasswordPageError"
-                    If Not m_page.IsPassword Then Return True
+                    If Not _page.IsPassword Then Return True
                 Case "Metatags"
                     ' Metatags returns here and never consults the base rule. It is read-only
                     ' exactly when the project's meta tags are used.
-                    Return m_page.UseProjectMeta
+                    Return _page.UseProjectMeta
             End Select
 
             Return MyBase.IsReadOnly
