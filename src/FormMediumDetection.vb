@@ -59,8 +59,6 @@ Public Class FormMediumDetection
 
         m_blnInitDone = True
 
-        Return
-
 
     End Sub
 
