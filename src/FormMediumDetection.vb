@@ -95,7 +95,7 @@ Public Class FormMediumDetection
             Me.DialogResult = DialogResult.Cancel
             Me.Close()
 
-            Return True                                         'Processing of this..stops ok.
+            Return True                                         'Handled here: the key goes no further.
 
         End If
 
@@ -106,7 +106,7 @@ Public Class FormMediumDetection
             'Run the OK button's procedure
             Call ButOk_Click(Nothing, Nothing)
 
-            Return True                                         'Processing of this..stops tab stop.
+            Return True                                         'Handled here: the key goes no further.
 
         End If
 
